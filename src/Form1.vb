@@ -15,7 +15,7 @@ Public Class Form1
         SerialN = ""
         Try
             AgregarLog.Text = "Conectando"
-            Conectado = F21.Connect_Net("192.168.1.201", 4370)
+            Conectado = F21.Connect_Net(My.Settings.IP, 4370)
             If Conectado = True Then
                 Label1.Text = "Conección exitosa"
                 F21.GetSerialNumber(SensorN, SerialN)
