@@ -2,7 +2,6 @@
 ' 127.0.0.1 port 4370 and serves one client after another. Each request is a line with a value's
 ' name; the answer is the value given at start, or an empty line for a value it was not given.
 ' Start: mono Terminal.exe SerialNumber=ABC123 MAC=00:17:61:01:02:03 SensorSN=5
-Imports System.Collections.Generic
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -47,7 +46,7 @@ Public Class Terminal
                     Dim writer As New StreamWriter(client.GetStream()) With {.AutoFlush = True}
                     Dim name As String = reader.ReadLine()
                     While name IsNot Nothing
-                        Dim value As String = ""
+                        Dim value As String = Nothing
                         values.TryGetValue(name, value)
                         writer.WriteLine(value)
                         name = reader.ReadLine()

@@ -14,15 +14,14 @@ Namespace zkemkeeper
 
         Public Function Connect_Net(ByVal ip As String, ByVal port As Integer) As Boolean
             If client IsNot Nothing Then client.Close()
-            client = Nothing
+            client = New TcpClient()
             Try
-                Dim c As New TcpClient()
-                c.Connect(ip, port)
-                client = c
-                reader = New StreamReader(c.GetStream())
-                writer = New StreamWriter(c.GetStream()) With {.AutoFlush = True}
+                client.Connect(ip, port)
+                reader = New StreamReader(client.GetStream())
+                writer = New StreamWriter(client.GetStream()) With {.AutoFlush = True}
                 Return True
             Catch ex As SocketException
+                client = Nothing
                 Return False
             End Try
         End Function
